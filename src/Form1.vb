@@ -129,28 +129,28 @@ Public Class Form1
             Order(Random) = Temp
         Next
         'シャッフル
-        Dim Row, Colums As Byte
-        For Row = 0 To 7
-            For Colums = 0 To 5
+        Dim Column, Row As Byte
+        For Column = 0 To 7
+            For Row = 0 To 5
 
                 ' Eight columns by six rows give 48 slots for 47 prefectures; slot (7, 5) would be
                 ' index 47.
-                If Row = 7 And Colums = 5 Then
+                If Column = 7 And Row = 5 Then
                     Continue For
                 End If
                 '沖縄の次の枠はスキップ
 
                 Dim Button As New Button
-                ' The index runs down each column: Row 2, Colums 1 gives 2 + 8 = 10, drawn at Left
+                ' The index runs along each row: Column 2, Row 1 gives 2 + 8 = 10, drawn at Left
                 ' 136, Top 360. Click and hover handlers rely on TabIndex being the prefecture
                 ' index.
-                Button.TabIndex = Row + (8 * Colums)
+                Button.TabIndex = Column + (8 * Row)
                 Button.Width = 60
                 Button.Height = 20
-                Button.Text = Prefecture(Row + (8 * Colums))
-                Button.Top = 340 + (20 * Colums)
-                Button.Left = 12 + (62 * Row)
-                PrefBtn(Row + (8 * Colums)) = Button
+                Button.Text = Prefecture(Column + (8 * Row))
+                Button.Top = 340 + (20 * Row)
+                Button.Left = 12 + (62 * Column)
+                PrefBtn(Column + (8 * Row)) = Button
                 AddHandler Button.Click, AddressOf PrefBtn_Click
                 AddHandler Button.MouseMove, AddressOf PrefBtn_MouseMove
                 Me.Controls.Add(Button)
