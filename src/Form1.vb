@@ -261,20 +261,20 @@ Public Class Form1
     'リトライボタンがクリックされた際の処理
 
     Private Sub PrefBtn_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim E1 As String = ""  '２文字目
-        ' Cases 0, 12, 25 and 26 are the prefectures whose names end in 道, 都 or 府; E1 begins the
-        ' label before 庁所在地.
+        Dim Suffix As String = ""  '２文字目
+        ' Cases 0, 12, 25 and 26 are the prefectures whose names end in 道, 都 or 府; Suffix begins
+        ' the label before 庁所在地.
         Select Case sender.TabIndex
             Case 0
-                E1 = "道"
+                Suffix = "道"
             Case 12
-                E1 = "都"
+                Suffix = "都"
             Case 25
-                E1 = "府"
+                Suffix = "府"
             Case 26
-                E1 = "府"
+                Suffix = "府"
             Case Else
-                E1 = "県"
+                Suffix = "県"
         End Select
 
         Dim Number As String = ""
@@ -284,7 +284,7 @@ Public Class Form1
         Else
             Number = sender.TabIndex + 1
         End If
-        InfoLabel.Text = "都道府県情報 ： " & Prefecture(sender.TabIndex) & "(" & Number & ")  " & E1 & "庁所在地 : " & City(sender.TabIndex)
+        InfoLabel.Text = "都道府県情報 ： " & Prefecture(sender.TabIndex) & "(" & Number & ")  " & Suffix & "庁所在地 : " & City(sender.TabIndex)
     End Sub
     '都道府県ボタンにマウスオーバーした際の表示
 
